@@ -40,8 +40,33 @@ Partial Public Class Form1
 
         CheckSum = Hex(checksumDec)
     End Function
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer, j As Integer
+
+        CmdHotStart = "$PMTK101*32"
+        CmdWarmStart = "$PMTK102*31"
+        CmdColdStart = "$PMTK103*30"
+        CmdFactoryReset = "$PMTK104*37"
+        CmdQueryFWversion = "$PMTK605*31"
+        Cmd400 = "$PMTK400*36"
+        CmdQueryNMAformat = "$PMTK414*33"
+        CmdStandbyMode = "$PMTK161,0*28"
+        CmdALModeStandby = "$PMTK225,8*23"
+        CmdALModeGoback = "$PMTK225,0*2B"
+        CmdAICEnable = "$PMTK286,1*23"
+        CmdAICDisable = "$PMTK286,0*22"
+        CmdEASyQuery = "$PMTK869,0*29"
+        CmdEASyEnable = "$PMTK869,1,1*35"
+        CmdEASyDisable = "$PMTK869,1,0*34"
+        CmdLOXQuery_status = "$PMTK183*38"
+        CmdLOXEraseFlash = "$PMTK184,1*22"
+        CmdLOXStartLogger = "$PMTK185,0*22"
+        CmdLOXStopLogger = "$PMTK185,1*23"
+        CmdLOXDonwloadFullData = "$PMTK622,0*28"
+        CmdLOXDonwloadData = "$PMTK622,1*29"
+        ChkEPO = "$PMTK607*33"
+        ' Bias in minutes of UTC less local time, as GGA and RMC read it (-480 for UTC+8).
+        tzi.bias = -TimeZoneInfo.Local.GetUtcOffset(Date.Now).TotalMinutes
 
         lbCmd1.Text = ""
         lbCmd2.Text = ""
@@ -54,6 +79,7 @@ Partial Public Class Form1
         Pbar2.Value = 0
         Pbar2.BarType = ProgBar.ProgBarPlus.eBarType.Normal
         '----------------------------------------------------------------------------
+        ReDim EPOpacket(190)
         EPOpacket(0) = 4
         EPOpacket(1) = 36
         EPOpacket(2) = &HBF
@@ -129,7 +155,7 @@ Partial Public Class Form1
     Private Sub _radar_ImageUpdate(ByVal sender As System.Object, ByVal e As Blaney.ImageUpdateEventArgs)
         PictureBox1.Image = e.Image
     End Sub
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Save Com Port Setting
         My.Settings.MyComport = CbBComPort.Text
         My.Settings.MyBR = CbBBaudrate.Text

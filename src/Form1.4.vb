@@ -131,7 +131,7 @@ Partial Public Class Form1
 
             ' Shifts the UTC hour by tzi.bias minutes. For example, hour 23 with bias -480 gives
             ' 31, shown as 07.
-            lbTime.Text = Format(((Val(Strings.Left(strPart(1), 2)) - tzi.bias / 60) Mod 24), "#00") & ":" & Mid(strPart(1), 3, 2) & ":" & Mid(strPart(1), 5, 2)
+            lbTime.Text = Format(((Val(Strings.Left(strPart(1), 2)) - tzi.bias / 60) Mod 24 + 24) Mod 24, "#00") & ":" & Mid(strPart(1), 3, 2) & ":" & Mid(strPart(1), 5, 2)
             ' The same example gives 31 \ 24 = 1, so the day shown is one more than the UTC day.
             If (Val(Strings.Left(strPart(1), 2)) - tzi.bias / 60) \ 24 > 0 Then
                 Date_Acc = 1

@@ -405,7 +405,7 @@ Partial Public Class Form1
 
         Y = Year(tDate.AddSeconds(intGPSsecond))
         M = Month(tDate.AddSeconds(intGPSsecond))
-        D = Day(tDate.AddSeconds(intGPSsecond))
+        D = DateAndTime.Day(tDate.AddSeconds(intGPSsecond))
         h = Hour(tDate.AddSeconds(intGPSsecond))
         n = Minute(tDate.AddSeconds(intGPSsecond))
         s = Second(tDate.AddSeconds(intGPSsecond))

@@ -97,9 +97,9 @@ Partial Public Class Form1
     Public aryComPorts() As String
     Public ScanCount As Integer
     ''' <summary>
-    ''' A DateTime field holds DateTime.MinValue until assigned, not the current time.
+    ''' The start of the count of seconds that GPStoUTC adds: 1970-01-01 00:00.
     ''' </summary>
-    Public tDate As DateTime
+    Public tDate As DateTime = #1/1/1970#
     Public intGPSWeek As Integer
     Public intGPSTow As Integer
     Public intUTCcor As Integer
