@@ -7,7 +7,7 @@ set -eu
 here=$(cd "$(dirname "$0")" && pwd)
 scenario=$(realpath "${1:-$here/stubs/scenario.txt}")
 run=${RUN_DIR:-$here/run}
-mkdir -p "$run/ftp"
+mkdir -p "$run/ftp" "$HOME/Desktop"
 
 dotnet build "$here/src/3339Tool.vbproj" -nologo -v q -o "$run/bin" >/dev/null
 dotnet build "$here/stubs/Receiver/Receiver.vbproj" -nologo -v q -o "$run/bin" >/dev/null

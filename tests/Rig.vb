@@ -22,6 +22,8 @@ Public NotInheritable Class Rig
     Public Sub New(Optional receiver As Boolean = True, Optional ftp As Boolean = False)
         Dir = Path.Combine(Path.GetTempPath(), "rig-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Dir)
+        ' Mono's file dialogs open on the desktop folder and complain when it is missing.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         Environment.CurrentDirectory = Dir
         If receiver Then
             Start("socat", "pty,raw,echo=0,link=COM3 pty,raw,echo=0,link=receiver.pty")
@@ -53,6 +55,17 @@ Public NotInheritable Class Rig
         If port = "COM3" Then Assert.True(Until(Function() Form.lbFixtype.Text = "3D", 10), "no fix from the receiver stand-in")
     End Sub
 
+    ''' <summary>Clicks a button as a user does: its tab page is brought to the front first.</summary>
+    Public Sub Click(ByVal button As Button)
+        Dim c As Control = button
+        While c IsNot Nothing
+            If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
+            c = c.Parent
+        End While
+        Pump(0.05)
+        button.PerformClick()
+    End Sub
+
     ''' <summary>A control of Form1 or Form2 by name, for those the form keeps private.</summary>
     Public Function Find(Of T As Control)(ByVal owner As Control, ByVal name As String) As T
         Return DirectCast(owner.Controls.Find(name, True).Single(), T)
@@ -74,7 +87,7 @@ Public NotInheritable Class Rig
     End Function
 
     Private Sub DialogTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles DialogTimer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             Dim t As Type = f.GetType()
             If t.FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
                 Messages.Add(CStr(t.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
@@ -83,7 +96,10 @@ Public NotInheritable Class Rig
                 Dim all As List(Of Control) = Descendants(f)
                 all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList AndAlso c.GetType() Is GetType(ComboBox)).Text = FileAnswer
                 all.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+            Else
+                Continue For
             End If
+            Exit For
         Next
     End Sub
 
@@ -121,7 +137,10 @@ Public NotInheritable Class Rig
         Form.Close()
         Pump(0.2)
         For Each p As Process In _procs
-            If Not p.HasExited Then p.Kill()
+            Try
+                p.Kill()
+            Catch ex As Exception
+            End Try
             p.WaitForExit()
         Next
         Environment.CurrentDirectory = _oldDir
