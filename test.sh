@@ -14,7 +14,7 @@ if [ -z "${DISPLAY:-}" ]; then
 fi
 LD_PRELOAD="$here/run/libptyioctl.so" MONO_IOMAP=all dotnet test tests/Tests.vbproj -nologo 2>&1 | tee run/test.log
 status=${PIPESTATUS[0]}
-[ -n "$xvfb" ] && kill "$xvfb"
+[ -n "$xvfb" ] && kill "$xvfb" 2>/dev/null
 line=$(grep -E "^(Passed|Failed)!" run/test.log | tail -1)
 passed=$(echo "$line" | sed -nE 's/.*Passed: +([0-9]+).*/\1/p')
 failed=$(echo "$line" | sed -nE 's/.*Failed: +([0-9]+),.*/\1/p')
