@@ -24,6 +24,6 @@ cd "$run"
 rm -f COM3 receiver.pty
 socat pty,raw,echo=0,link=COM3 pty,raw,echo=0,link=receiver.pty & pids+=($!)
 while [ ! -e receiver.pty ]; do sleep 0.1; done
-mono bin/Receiver.exe receiver.pty "$scenario" ftp & pids+=($!)
+mono bin/Receiver.exe receiver.pty COM3 "$scenario" ftp & pids+=($!)
 /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 21 -d ftp >ftp.log 2>&1 & pids+=($!)
 LD_PRELOAD="$run/libptyioctl.so" MONO_IOMAP=all mono bin/3339Tool.exe

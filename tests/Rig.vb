@@ -28,7 +28,7 @@ Public NotInheritable Class Rig
         If receiver Then
             Start("socat", "pty,raw,echo=0,link=COM3 pty,raw,echo=0,link=receiver.pty")
             Until(Function() File.Exists("receiver.pty"), 5)
-            Start("mono", Quote(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Receiver.exe")) & " receiver.pty " & Quote(Path.Combine(Root, "stubs", "scenario.txt")) & " .")
+            Start("mono", Quote(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Receiver.exe")) & " receiver.pty COM3 " & Quote(Path.Combine(Root, "stubs", "scenario.txt")) & " .")
         End If
         If ftp Then Start("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p 21 -d " & Quote(Dir))
         Form.Show()
