@@ -115,9 +115,19 @@ Public Class LocusTests
             File.WriteAllBytes(bin, Sector(127, Record127(1765800000, 25.5F, 121.25F, 45, 18, 90), Record127(1765800001, 25.75F, 121.5F, 45, 18, 90)))
             rig.Form2.Locus_Parser_Start(bin)
             rig.FileAnswer = Path.Combine(rig.Dir, "LOCUS_DataLogger.xml")
-            ' The page is opened with Process.Start last; this machine's Mono refuses that (Access denied).
-            Dim opened As Exception = Record.Exception(Sub() rig.Click(rig.Form.btnLOXShowLog))
-            If opened IsNot Nothing Then Assert.IsType(Of System.ComponentModel.Win32Exception)(opened)
+            ' The page is opened with Process.Start: an xdg-open of the test's own, first on PATH, records what it is given.
+            Dim opener As String = Path.Combine(rig.Dir, "xdg-open")
+            File.WriteAllText(opener, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & opener & ".txt""" & vbLf)
+            Process.Start("chmod", "+x " & opener).WaitForExit()
+            Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+            Environment.SetEnvironmentVariable("PATH", rig.Dir & ":" & oldPath)
+            Try
+                rig.Click(rig.Form.btnLOXShowLog)
+            Finally
+                Environment.SetEnvironmentVariable("PATH", oldPath)
+            End Try
+            Assert.True(Rig.Until(Function() File.Exists(opener & ".txt") AndAlso File.ReadAllText(opener & ".txt").EndsWith(vbLf), 5), "the page never reached xdg-open")
+            Assert.Equal(Path.Combine(rig.Dir, "Web", "DataLogger.html"), File.ReadAllText(opener & ".txt").Trim())
             Dim html As String = File.ReadAllText(Path.Combine(rig.Dir, "Web", "DataLogger.html"))
             Assert.Contains("pts[0] = new GLatLng(25.500000, 121.250000);", html)
             Assert.Contains("pts[1] = new GLatLng(25.750000, 121.500000);", html)
