@@ -575,6 +575,7 @@ Partial Class Form1
         Me.TabPage3.Controls.Add(Me.num3)
         Me.TabPage3.Controls.Add(Me.btnPeriodicEPH)
         Me.TabPage3.Controls.Add(Me.btnPeriodicSet)
+        Me.TabPage3.Controls.Add(Me.Button2)
         Me.TabPage3.Controls.Add(Me.Label31)
         Me.TabPage3.Controls.Add(Me.num1)
         Me.TabPage3.Controls.Add(Me.num2)
@@ -584,7 +585,6 @@ Partial Class Form1
         Me.TabPage3.Controls.Add(Me.lbCmd2)
         Me.TabPage3.Controls.Add(Me.Label2)
         Me.TabPage3.Controls.Add(Me.Label3)
-        Me.TabPage3.Controls.Add(Me.Button2)
         Me.TabPage3.Location = New System.Drawing.Point(4, 24)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Size = New System.Drawing.Size(620, 308)
@@ -893,11 +893,11 @@ Partial Class Form1
         Me.TabPage4.Controls.Add(Me.btnALSet)
         Me.TabPage4.Controls.Add(Me.RadioButton4)
         Me.TabPage4.Controls.Add(Me.RadioButton3)
+        Me.TabPage4.Controls.Add(Me.Button3)
         Me.TabPage4.Controls.Add(Me.GroupBox7)
         Me.TabPage4.Controls.Add(Me.lbCmd3)
         Me.TabPage4.Controls.Add(Me.Label4)
         Me.TabPage4.Controls.Add(Me.Label5)
-        Me.TabPage4.Controls.Add(Me.Button3)
         Me.TabPage4.Location = New System.Drawing.Point(4, 24)
         Me.TabPage4.Name = "TabPage4"
         Me.TabPage4.Size = New System.Drawing.Size(620, 308)
