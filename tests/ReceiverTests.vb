@@ -71,6 +71,7 @@ Public Class ReceiverTests
             Dim f = rig.Form
             Dim chart = rig.Find(Of SpPerfChart.PerfChart)(f, "PerfChart1")
             rig.Connect()
+            rig.AwaitStartupQueries()
             rig.Click(f.btnStandby)
             Assert.Equal("Standby Mode Cmd: $PMTK161,0*28", f.lbCmd1.Text)
             Rig.Until(Function() chart.Values.Count >= 5, 8)
@@ -88,6 +89,7 @@ Public Class ReceiverTests
             Dim f = rig.Form
             Dim chart = rig.Find(Of SpPerfChart.PerfChart)(f, "PerfChart2")
             rig.Connect()
+            rig.AwaitStartupQueries()
             rig.Find(Of NumericUpDown)(f, "num1").Value = 2000
             rig.Find(Of NumericUpDown)(f, "num2").Value = 3000
             rig.Click(f.btnPeriodicSet)
@@ -107,6 +109,7 @@ Public Class ReceiverTests
             Dim f = rig.Form
             Dim chart = rig.Find(Of SpPerfChart.PerfChart)(f, "PerfChart3")
             rig.Connect()
+            rig.AwaitStartupQueries()
             f.RadioButton3.Checked = True
             rig.Click(f.btnALSet)
             Assert.Equal("AlwaysLocate Mode On Cmd: $PMTK225,8*23", f.lbCmd3.Text)
@@ -119,11 +122,28 @@ Public Class ReceiverTests
     End Sub
 
     <Fact>
+    Public Sub PeriodicAndAlwaysLocate_TheirSetControlsTakeTheMouse()
+        Using rig As New Rig()
+            Dim f = rig.Form
+            rig.Connect()
+            rig.MouseClick(f.btnPeriodicEPH)
+            Assert.StartsWith("Periodic EPH Receiver Cmd: $PMTK223,1,", f.lbCmd2.Text)
+            rig.MouseClick(f.btnPeriodicSet)
+            Assert.StartsWith("Periodic Mode Cmd: $PMTK225,1,", f.lbCmd2.Text)
+            rig.MouseClick(f.RadioButton4)
+            Assert.True(f.RadioButton4.Checked)
+            rig.MouseClick(f.btnALSet)
+            Assert.Equal("AlwaysLocate Mode Off Cmd: $PMTK225,0*2B", f.lbCmd3.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Aic_Enable_IsTakenAndChartsTheFix()
         Using rig As New Rig()
             Dim f = rig.Form
             Dim chart = rig.Find(Of SpPerfChart.PerfChart)(f, "PerfChart4")
             rig.Connect()
+            rig.AwaitStartupQueries()
             f.RadioButton5.Checked = True
             rig.Click(f.btnAIC)
             Assert.Equal("Enable AIC function Cmd: $PMTK286,1*23", f.lbCmd4.Text)

@@ -55,15 +55,35 @@ Public NotInheritable Class Rig
         If port = "COM3" Then Assert.True(Until(Function() Form.lbFixtype.Text = "3D", 10), "no fix from the receiver stand-in")
     End Sub
 
+    ''' <summary>
+    ''' Waits until Form1's start-up queries (update rate, NMEA settings, EPO and firmware) are answered
+    ''' and no longer sent: each byte they send wakes a receiver in standby.
+    ''' </summary>
+    Public Sub AwaitStartupQueries()
+        Assert.True(Until(Function() Not Form.HZtimer.Enabled AndAlso Not Form.NMATimer.Enabled AndAlso Not Form.GetACKTimer.Enabled, 5), "start-up queries unanswered")
+    End Sub
+
     ''' <summary>Clicks a button as a user does: its tab page is brought to the front first.</summary>
     Public Sub Click(ByVal button As Button)
-        Dim c As Control = button
+        BringForward(button)
+        button.PerformClick()
+    End Sub
+
+    ''' <summary>Clicks a control with the mouse, through the X server (xdotool), once its tab page is in front.</summary>
+    Public Sub MouseClick(ByVal target As Control)
+        BringForward(target)
+        Dim p As Point = target.PointToScreen(New Point(target.Width \ 2, target.Height \ 2))
+        Process.Start(New ProcessStartInfo("xdotool", "mousemove " & p.X & " " & p.Y & " click 1") With {.UseShellExecute = False}).WaitForExit()
+        Pump(0.3)
+    End Sub
+
+    Private Shared Sub BringForward(ByVal target As Control)
+        Dim c As Control = target
         While c IsNot Nothing
             If TypeOf c Is TabPage Then DirectCast(c.Parent, TabControl).SelectedTab = DirectCast(c, TabPage)
             c = c.Parent
         End While
         Pump(0.05)
-        button.PerformClick()
     End Sub
 
     ''' <summary>A control of Form1 or Form2 by name, for those the form keeps private.</summary>
