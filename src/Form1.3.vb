@@ -283,7 +283,7 @@ Partial Public Class Form1
                             InitLoc = InStr(strtime, strdata, vbCrLf)
                             ' The appended CrLf gives the last line a CR, so the line loop in
                             ' PhraseNMEA reaches it.
-                            tempData = Mid(strdata, starLoc, InitLoc - 1) + vbCrLf
+                            tempData = Mid(strdata, starLoc, InitLoc - starLoc) + vbCrLf
                             ' This drops the buffer through the CR of the RMC line and keeps later
                             ' text for the next tick. The PMTKLOG and PMTK869 checks read the same
                             ' buffer, so they must run before this cut or their replies are lost.
@@ -380,10 +380,12 @@ Partial Public Class Form1
             ' adding 24 gives 21.
             lbTime.Text = Format(((Val(Strings.Left(arrNMEA(1), 2)) - (tzi.bias / 60)) Mod 24 + 24) Mod 24, "#00") & ":" + Mid$(arrNMEA(1), 3, 2) + ":" + Mid$(arrNMEA(1), 5, 2)
 
-            ' Only a forward roll past midnight sets 1. A negative result, meaning the previous
-            ' day, leaves 0.
+            ' A forward roll past midnight sets 1. A negative result, meaning the previous day,
+            ' sets -1.
             If (Val(Strings.Left(arrNMEA(1), 2)) - (tzi.bias / 60)) \ 24 > 0 Then
                 Date_Acc = 1
+            ElseIf Val(Strings.Left(arrNMEA(1), 2)) - (tzi.bias / 60) < 0 Then
+                Date_Acc = -1
             Else
                 Date_Acc = 0
             End If

@@ -132,9 +132,12 @@ Partial Public Class Form1
             ' Shifts the UTC hour by tzi.bias minutes. For example, hour 23 with bias -480 gives
             ' 31, shown as 07.
             lbTime.Text = Format(((Val(Strings.Left(strPart(1), 2)) - tzi.bias / 60) Mod 24 + 24) Mod 24, "#00") & ":" & Mid(strPart(1), 3, 2) & ":" & Mid(strPart(1), 5, 2)
-            ' The same example gives 31 \ 24 = 1, so the day shown is one more than the UTC day.
+            ' The same example gives 31 \ 24 = 1, so the day shown is one more than the UTC day. A
+            ' negative result, west of UTC, shows the day before.
             If (Val(Strings.Left(strPart(1), 2)) - tzi.bias / 60) \ 24 > 0 Then
                 Date_Acc = 1
+            ElseIf Val(Strings.Left(strPart(1), 2)) - tzi.bias / 60 < 0 Then
+                Date_Acc = -1
             Else
                 Date_Acc = 0
             End If
@@ -152,8 +155,10 @@ Partial Public Class Form1
             Else
                 lbLon.Text = Format(0, "0.0°")
             End If
-            ' Shown as year/month/day. Str puts a leading space before the year.
-            lbDate.Text = Str(2000 + Val(Strings.Right(strPart(9), 2))) & "/" & Format(Val(Mid(strPart(9), 3, 2)), "#00") & "/" & Format(Val(Strings.Left(strPart(9), 2)) + Date_Acc, "#00")
+            ' Shown as year/month/day; DateSerial carries a moved day across the month and year.
+            ' Str puts a leading space before the year.
+            Dim dtLocal As Date = DateSerial(2000 + Val(Strings.Right(strPart(9), 2)), Val(Mid(strPart(9), 3, 2)), Val(Strings.Left(strPart(9), 2)) + Date_Acc)
+            lbDate.Text = Str(Year(dtLocal)) & "/" & Format(Month(dtLocal), "#00") & "/" & Format(DateAndTime.Day(dtLocal), "#00")
 
         Catch ex As Exception
 

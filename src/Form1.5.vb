@@ -84,6 +84,7 @@ Partial Public Class Form1
         CheckTimer.Enabled = False
         Call InitSNR()
         Form2.Close()
+        If binFile IsNot Nothing Then binFile.Close()
         SerialPort1.Close()
     End Sub
 
@@ -105,6 +106,12 @@ Partial Public Class Form1
             PBar1.CylonRun = False
             PBar1.BarType = eBarType.Bar
             ErrMode = 0
+            lblInfo.Visible = False
+            lblInfo.Text = ""
+            btnDownload.Enabled = True
+            Timer1.Enabled = True
+            Timer2.Enabled = True
+            MessageBox.Show("Download EPO data failed! Please try again!")
         Else
             PBar1.CylonRun = False
             UpdateEPO()
@@ -159,6 +166,9 @@ Partial Public Class Form1
             Else
                 MsgBox("Network is not available!")
                 PBar1.CylonRun = False
+                btnDownload.Enabled = True
+                Timer1.Enabled = True
+                Timer2.Enabled = True
             End If
         Catch ex As Exception
             PBar1.CylonRun = False
@@ -187,6 +197,7 @@ Partial Public Class Form1
 
             flagFinal = False
             EPOcnt = 0
+            EPOtemp = New Byte() {}
 
             Timer1.Enabled = False
             Timer2.Enabled = False
@@ -245,6 +256,8 @@ Partial Public Class Form1
                     EPOcnt = EPOcnt + 1
                 End If
                 flagFinal = True
+                ' With no partial packet there is no acknowledgement to wait for: the final packet goes now.
+                If (lenfile Mod 180) = 0 Then sendEPO()
             End If
         End If
     End Sub
@@ -346,14 +359,18 @@ Partial Public Class Form1
         Dim indx As Integer
         Dim parseIn As Byte()
         Dim chkEPOtmp As String() = New String(0 To 11) {}
-        parseIn = strIn
+        ' The bytes of the ticks before come first, so an acknowledgement split across ticks is read whole.
+        parseIn = EPOtemp.Concat(strIn).ToArray()
+        EPOtemp = parseIn
         Dim Raw_msg As String = ""
         Dim tMpStr As String
         Try
             For indx = 0 To UBound(parseIn)
                 Raw_msg = Raw_msg & String.Format("{0:X2}", parseIn(indx))
             Next
-            If InStr(Raw_msg, "04240C000200") > 0 Then
+            If InStr(Raw_msg, "04240C000200") > 0 AndAlso Len(Raw_msg) - InStr(Raw_msg, "04240C000200") >= 23 Then
+                EPOtemp = New Byte() {}
+                FailCount = 0
                 Dim idxheader As Integer = InStr(Raw_msg, "04240C000200")
                 tMpStr = Raw_msg.Substring(idxheader - 1, 24)
                 accuCount = Val("&H" & tMpStr.Substring(12, 2)) + (Val("&H" & tMpStr.Substring(14, 2)) * 256)
@@ -364,7 +381,9 @@ Partial Public Class Form1
                     Else
                         Timer3.Enabled = False
                         binFile.Close()
+                        modeNMEA()
                         MessageBox.Show("1Update error! Please try again!")
+                        Exit Sub
                     End If
                 Else
                     Timer3.Enabled = False

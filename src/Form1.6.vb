@@ -161,10 +161,10 @@ Partial Public Class Form1
             HtmlMap = HtmlMap & vbTab & vbTab & "markerOptions = { icon:myIcon };" & vbCrLf
             HtmlMap = HtmlMap & vbTab & vbTab & "var marker = new GMarker(point, markerOptions); " & vbCrLf
             HtmlMap = HtmlMap & vbTab & vbTab & "GEvent.addListener(marker, ""click"", function() {" & vbCrLf
-            HtmlMap = HtmlMap & vbTab & vbTab & "if (valueNSAT > 8){" & vbCrLf
-            HtmlMap = HtmlMap & vbTab & vbTab & vbTab & "var tabs = [new GInfoWindowTab(""Info"", ""<div style='width:700px'>"" + html + ""</div>"")]; }" & vbCrLf
-            HtmlMap = HtmlMap & vbTab & vbTab & "else if (valueNSAT > 10){" & vbCrLf
+            HtmlMap = HtmlMap & vbTab & vbTab & "if (valueNSAT > 10){" & vbCrLf
             HtmlMap = HtmlMap & vbTab & vbTab & vbTab & "var tabs = [new GInfoWindowTab(""Info"", ""<div style='width:1000px'>"" + html + ""</div>"")]; }" & vbCrLf
+            HtmlMap = HtmlMap & vbTab & vbTab & "else if (valueNSAT > 8){" & vbCrLf
+            HtmlMap = HtmlMap & vbTab & vbTab & vbTab & "var tabs = [new GInfoWindowTab(""Info"", ""<div style='width:700px'>"" + html + ""</div>"")]; }" & vbCrLf
             HtmlMap = HtmlMap & vbTab & vbTab & "else {" & vbCrLf
             HtmlMap = HtmlMap & vbTab & vbTab & vbTab & "var tabs = [new GInfoWindowTab(""Info"", ""<div style='width:500px'>"" + html + ""</div>"")]; }" & vbCrLf
             HtmlMap = HtmlMap & vbTab & vbTab & "marker.openInfoWindowHtml(tabs);" & vbCrLf

@@ -25,6 +25,22 @@ Public Class ReceiverTests
     End Sub
 
     <Fact>
+    Public Sub Rmc_ShowsTheLocalDate_TheDayBeforeWestOfUtc_AndAcrossMonthAndYearEnds()
+        Using rig As New Rig(receiver:=False)
+            Dim f = rig.Form
+            Dim s As Func(Of String, String) = Function(body) "$" & body & "*" & f.CheckSum(body) & vbCrLf
+            For Each c In {New With {.Bias = 300, .Utc = "023000.000", .Ddmmyy = "010126", .Time = "21:30:00", .Day = " 2025/12/31"},
+                           New With {.Bias = -480, .Utc = "203000.000", .Ddmmyy = "311226", .Time = "04:30:00", .Day = " 2027/01/01"}}
+                f.tzi.bias = c.Bias
+                f.PhraseNMEA(s("GPGGA," & c.Utc & ",2501.9800,N,12133.9000,E,1,08,0.90,45.0,M,15.0,M,,") &
+                             s("GPRMC," & c.Utc & ",A,2501.9800,N,12133.9000,E,10.00,45.00," & c.Ddmmyy & ",,,A"))
+                Assert.Equal(c.Time, f.lbTime.Text)
+                Assert.Equal(c.Day, f.lbDate.Text)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Open_OnAPortWithNothingBehind_SaysOpenPortError()
         Using rig As New Rig()
             rig.Connect("COM5")
@@ -217,10 +233,38 @@ Public Class ReceiverTests
             Rig.Pump(3)
             Dim firstHour As Integer = CInt(Math.Floor((DateTime.UtcNow - New DateTime(1980, 1, 6)).TotalHours / 6)) * 6
             rig.Click(f.btnDownload)
+            ' The first packet's acknowledgement reaches the tool in two pieces, cut inside its header.
+            Assert.True(Rig.Until(Function() f.Timer3.Enabled, 30), "upload did not start: " & f.lblInfo.Text)
+            f.Timer3.Enabled = False
+            Dim got As New List(Of Byte)
+            Assert.True(Rig.Until(Function()
+                                      While f.SerialPort1.BytesToRead > 0
+                                          got.Add(CByte(f.SerialPort1.ReadByte()))
+                                      End While
+                                      Return got.Count >= 12 AndAlso got(got.Count - 12) = 4 AndAlso got(got.Count - 11) = &H24 AndAlso got(got.Count - 1) = 10
+                                  End Function, 3), "no acknowledgement")
+            f.ParseACK(got.Take(got.Count - 9).ToArray())
+            f.ParseACK(got.Skip(got.Count - 9).ToArray())
+            Assert.Equal(2, f.EPOcnt)
             Assert.True(Rig.Until(Function() f.lblInfo.Text = "Update EPO data complete", 150), "upload did not end: " & f.lblInfo.Text)
             Assert.True(Rig.Until(Function() f.lblExpDate.ForeColor = Color.Green, 10), f.lblExpDate.Text)
             Assert.Equal("Expire Date : " & New DateTime(1980, 1, 6).AddHours(firstHour + 7 * 24).ToString("yyyy-MM-dd HH:mm:ss"), f.lblExpDate.Text)
             Assert.Empty(rig.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EpoDownload_WithNoServer_SaysSo_AndLetsTheUserTryAgain()
+        Using rig As New Rig()
+            Dim f = rig.Form
+            rig.Connect()
+            rig.AwaitStartupQueries()
+            rig.Click(f.btnDownload)
+            Assert.True(Rig.Until(Function() rig.Messages.Count > 0, 30), "no message: " & f.lblInfo.Text)
+            Assert.Equal("Download EPO data failed! Please try again!", rig.Messages.Single())
+            Assert.True(f.btnDownload.Enabled)
+            Dim shown As String = f.lbTime.Text
+            Assert.True(Rig.Until(Function() f.lbTime.Text <> shown, 3), "the NMEA stays stopped")
         End Using
     End Sub
 End Class
