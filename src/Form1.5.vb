@@ -368,10 +368,10 @@ Partial Public Class Form1
             For indx = 0 To UBound(parseIn)
                 Raw_msg = Raw_msg & String.Format("{0:X2}", parseIn(indx))
             Next
-            If InStr(Raw_msg, "04240C000200") > 0 AndAlso Len(Raw_msg) - InStr(Raw_msg, "04240C000200") >= 23 Then
+            Dim idxheader As Integer = InStr(Raw_msg, "04240C000200")
+            If idxheader > 0 AndAlso Len(Raw_msg) - idxheader >= 23 Then
                 EPOtemp = New Byte() {}
                 FailCount = 0
-                Dim idxheader As Integer = InStr(Raw_msg, "04240C000200")
                 tMpStr = Raw_msg.Substring(idxheader - 1, 24)
                 accuCount = Val("&H" & tMpStr.Substring(12, 2)) + (Val("&H" & tMpStr.Substring(14, 2)) * 256)
                 pktPreCnt = Val(tMpStr.Substring(16, 2))
