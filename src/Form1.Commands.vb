@@ -295,7 +295,7 @@ Partial Public Class Form1
                         msg = "Factory Reset: " & vbCrLf & "    "
                 End Select
                 DisSec += 0.1
-                lbSec.Text = msg & Format(DisSec, "##0.0").ToString & " sec(s)"
+                lbSec.Text = msg & Format(DisSec, "##0.0") & " sec(s)"
             Else
                 ' Once a fix is seen the count stops and DisSec is zeroed, so the label keeps
                 ' showing the last elapsed time.

@@ -41,13 +41,13 @@ Partial Public Class Form1
                         If InStr(strActSat, strPart(i * 4)) > 0 Then
                             Dim _Item As Blaney.RadarItem
                             ' Azimuth (field i*4+2) is passed before elevation (field i*4+1).
-                            _Item = New Blaney.CircleRadarItem(strPart(i * 4), 27, Val(strPart(i * 4 + 2)), Val(strPart(i * 4 + 1)), Brushes.Green, Brushes.Yellow, Format(Val(strPart(i * 4 + 3)), "##").ToString)
+                            _Item = New Blaney.CircleRadarItem(strPart(i * 4), 27, Val(strPart(i * 4 + 2)), Val(strPart(i * 4 + 1)), Brushes.Green, Brushes.Yellow, Format(Val(strPart(i * 4 + 3)), "##"))
                             _radar.AddItem(_Item)
                             Me.GroupBox2.Controls("lbcn" & Disp_Sat_Num + 1).ForeColor = Color.Blue
                             CType(Me.GroupBox2.Controls("VerticalProgressBar" & Disp_Sat_Num + 1), VerticalProgressBar.VerticalProgressBar).Color = Color.Blue
                         Else
                             Dim _Item As Blaney.RadarItem
-                            _Item = New Blaney.CircleRadarItem(strPart(i * 4), 27, Val(strPart(i * 4 + 2)), Val(strPart(i * 4 + 1)), Brushes.Black, Brushes.LightSteelBlue, Format(Val(strPart(i * 4 + 3)), "##").ToString)
+                            _Item = New Blaney.CircleRadarItem(strPart(i * 4), 27, Val(strPart(i * 4 + 2)), Val(strPart(i * 4 + 1)), Brushes.Black, Brushes.LightSteelBlue, Format(Val(strPart(i * 4 + 3)), "##"))
                             _radar.AddItem(_Item)
                             CType(Me.GroupBox2.Controls("VerticalProgressBar" & Disp_Sat_Num + 1), VerticalProgressBar.VerticalProgressBar).Color = Color.LightSteelBlue
                             Me.GroupBox2.Controls("lbcn" & Disp_Sat_Num + 1).ForeColor = Color.Black
@@ -77,13 +77,13 @@ Partial Public Class Form1
                         CType(Me.GroupBox2.Controls("VerticalProgressBar" & Disp_Sat_Num + 1), VerticalProgressBar.VerticalProgressBar).Value = Val(strPart(i * 4 + 3)) * 1.7
                         If InStr(strActSat, strPart(i * 4)) > 0 Then
                             Dim _Item As Blaney.RadarItem
-                            _Item = New Blaney.CircleRadarItem(strPart(i * 4), 27, Val(strPart(i * 4 + 2)), Val(strPart(i * 4 + 1)), Brushes.Green, Brushes.Yellow, Format(Val(strPart(i * 4 + 3)), "##").ToString)
+                            _Item = New Blaney.CircleRadarItem(strPart(i * 4), 27, Val(strPart(i * 4 + 2)), Val(strPart(i * 4 + 1)), Brushes.Green, Brushes.Yellow, Format(Val(strPart(i * 4 + 3)), "##"))
                             _radar.AddItem(_Item)
                             CType(Me.GroupBox2.Controls("VerticalProgressBar" & Disp_Sat_Num + 1), VerticalProgressBar.VerticalProgressBar).Color = Color.Blue
                             Me.GroupBox2.Controls("lbcn" & Disp_Sat_Num + 1).ForeColor = Color.Blue
                         Else
                             Dim _Item As Blaney.RadarItem
-                            _Item = New Blaney.CircleRadarItem(strPart(i * 4), 27, Val(strPart(i * 4 + 2)), Val(strPart(i * 4 + 1)), Brushes.Black, Brushes.LightSteelBlue, Format(Val(strPart(i * 4 + 3)), "##").ToString)
+                            _Item = New Blaney.CircleRadarItem(strPart(i * 4), 27, Val(strPart(i * 4 + 2)), Val(strPart(i * 4 + 1)), Brushes.Black, Brushes.LightSteelBlue, Format(Val(strPart(i * 4 + 3)), "##"))
                             _radar.AddItem(_Item)
                             CType(Me.GroupBox2.Controls("VerticalProgressBar" & Disp_Sat_Num + 1), VerticalProgressBar.VerticalProgressBar).Color = Color.LightSteelBlue
                             Me.GroupBox2.Controls("lbcn" & Disp_Sat_Num + 1).ForeColor = Color.Black

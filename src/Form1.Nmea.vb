@@ -92,25 +92,25 @@ Partial Public Class Form1
 
                         ' Field 3 is hex. "A" gives 10 = 2+8, which checks cbFix and cbInterval. A
                         ' non-hex value throws, and the Catch restarts the port.
-                        If CLng(Val(Convert.ToString(Convert.ToInt32(Commastr(3), 16)))) And 1 Then
+                        If Convert.ToInt32(Commastr(3), 16) And 1 Then
                             cbAL.Checked = True
                         Else
                             cbAL.Checked = False
                         End If
 
-                        If CLng(Val(Convert.ToString(Convert.ToInt32(Commastr(3), 16)))) And 2 Then
+                        If Convert.ToInt32(Commastr(3), 16) And 2 Then
                             cbFix.Checked = True
                         Else
                             cbFix.Checked = False
                         End If
 
-                        If CLng(Val(Convert.ToString(Convert.ToInt32(Commastr(3), 16)))) And 4 Then
+                        If Convert.ToInt32(Commastr(3), 16) And 4 Then
                             cbNormal.Checked = True
                         Else
                             cbNormal.Checked = False
                         End If
 
-                        If CLng(Val(Convert.ToString(Convert.ToInt32(Commastr(3), 16)))) And 8 Then
+                        If Convert.ToInt32(Commastr(3), 16) And 8 Then
                             cbInterval.Checked = True
                             lbInterval.Text = Commastr(5) & " sec(s)"
                         Else
@@ -119,7 +119,7 @@ Partial Public Class Form1
 
                         End If
 
-                        If CLng(Val(Convert.ToString(Convert.ToInt32(Commastr(3), 16)))) And 16 Then
+                        If Convert.ToInt32(Commastr(3), 16) And 16 Then
                             cbDistance.Checked = True
                             lbDistance.Text = Commastr(6) & " meter(s)"
 
@@ -129,7 +129,7 @@ Partial Public Class Form1
 
                         End If
 
-                        If CLng(Val(Convert.ToString(Convert.ToInt32(Commastr(3), 16)))) And 32 Then
+                        If Convert.ToInt32(Commastr(3), 16) And 32 Then
                             cbSpeed.Checked = True
                             lbSpeed.Text = Commastr(7) & " m/s"
 
