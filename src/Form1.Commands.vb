@@ -33,11 +33,9 @@ Partial Public Class Form1
             Dim TempLon As String = ""
             Dim strVal As String = ""
             Dim HtmlMap As String = ""
-            Dim SvUsed As String = 0
 
             Dim ds As New System.Data.DataSet
-            Dim dt As New System.Data.DataTable
-            Dim dv As New DataView
+            Dim dt As System.Data.DataTable
 
 
             ' Only the first table of the file is read. Its column names must match the names
@@ -45,10 +43,8 @@ Partial Public Class Form1
             ds.ReadXml(OpenFileDialog2.FileName)
 
             dt = ds.Tables(0)
-            dv = New DataView(dt)
 
 
-            HtmlMap = ""
             HtmlMap = HtmlMap & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Strict//EN""  ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-strict.dtd"">" & vbCrLf
             HtmlMap = HtmlMap & "<html xmlns=""http://www.w3.org/1999/xhtml"" xmlns:v=""urn:schemas-microsoft-com:vml"">" & vbCrLf
             HtmlMap = HtmlMap & "<head>" & vbCrLf
@@ -202,10 +198,8 @@ Partial Public Class Form1
             ' above does nothing if the folder already exists.
             My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.CurrentDirectory & "\Web\DataLogger.html", HtmlMap, False)
 
-            Dim myprocess As New Process
             ' Opens the page with whatever program Windows has registered for .html files.
             System.Diagnostics.Process.Start(My.Computer.FileSystem.CurrentDirectory & "\Web\DataLogger.html")
-            myprocess.Close()
 
 
         End If
@@ -459,24 +453,7 @@ Partial Public Class Form1
         Dim StartPST As Integer
         Dim LenPST As Integer
 
-        Dim ChkSum(14) As String
-        Dim RTData As String = ""
-
-        ChkSum(0) = ""
-        ChkSum(1) = ""
-        ChkSum(2) = ""
-        ChkSum(3) = ""
-        ChkSum(4) = ""
-        ChkSum(5) = ""
-        ChkSum(6) = ""
-        ChkSum(7) = ""
-        ChkSum(8) = ""
-        ChkSum(9) = ""
-        ChkSum(10) = ""
-        ChkSum(11) = ""
-        ChkSum(12) = ""
-        ChkSum(13) = ""
-        ChkSum(14) = ""
+        Dim ChkSum() As String
 
         Try
             If SerialPort1.IsOpen Then

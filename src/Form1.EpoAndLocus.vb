@@ -146,9 +146,6 @@ Partial Public Class Form1
     End Sub
 
     Public Sub DownloadEPO()
-        Dim strFile As String = ""
-        Dim strFolder As String = ""
-
         PBar1.BarType = eBarType.CylonGlider
         PBar1.CylonRun = True
         Try
@@ -324,7 +321,6 @@ Partial Public Class Form1
             EPOpacket(&HBE) = &HA 'end of sentence
 
             pkti = 8
-            ReDim binPkt(cntMax)
             binPkt = binFile.ReadBytes(cntMax)
 
             For indx = 0 To (cntMax - 1)
@@ -353,12 +349,10 @@ Partial Public Class Form1
     End Sub
 
     Public Sub ParseACK(ByVal strIn As Byte())
-        Dim chksumOK As Byte() = New Byte(0 To 11) {}
         Dim accuCount As Integer
         Dim pktPreCnt As Integer
         Dim indx As Integer
         Dim parseIn As Byte()
-        Dim chkEPOtmp As String() = New String(0 To 11) {}
         ' The bytes of the ticks before come first, so an acknowledgement split across ticks is read whole.
         parseIn = EPOtemp.Concat(strIn).ToArray()
         EPOtemp = parseIn
@@ -395,7 +389,6 @@ Partial Public Class Form1
                 FailCount = FailCount + 1
             End If
             Timer3.Enabled = True
-            Raw_msg = ""
             If (FailCount = 12) Then
                 modeNMEA()
                 Timer3.Enabled = False
@@ -505,7 +498,6 @@ Partial Public Class Form1
             End If
 
             If InStr(strdata, "PMTK705") <> 0 Then
-                ReDim ack_message(4)
                 ptr1 = InStr(strdata, "PMTK705")
 
                 If strdata.IndexOf("*", ptr1) > 0 Then

@@ -27,15 +27,13 @@ Partial Public Class Form1
     ''' </summary>
     Function CheckSum(ByVal command As String) As String
         On Error Resume Next
-        Dim checksumN As Long, i As Long, checksumDec As Long, data1 As String
-        data1 = command
-        data1 = Mid(data1, 1)
+        Dim i As Long, checksumDec As Long
 
-        checksumDec = Asc(Mid(data1, 1, 1))
+        checksumDec = Asc(Mid(command, 1, 1))
 
         ' Starts at 2 because the first character already seeded checksumDec.
         For i = 2 To Len(command)
-            checksumDec = checksumDec Xor Asc(Mid(data1, i, 1))
+            checksumDec = checksumDec Xor Asc(Mid(command, i, 1))
         Next i
 
         CheckSum = Hex(checksumDec)

@@ -27,7 +27,6 @@ Partial Public Class Form1
         If SerialPort1.IsOpen = True Then
             Dim starLoc As Integer
             Dim strtime As Integer
-            Dim tempPMTKLOG(10) As String
             Dim Commastr() As String
             Dim tempData As String = ""
             Dim InitLoc As Integer
@@ -72,10 +71,9 @@ Partial Public Class Form1
                     starLoc = InStr(strdata, "PMTKLOG")
                     If InStr(starLoc, strdata, "*", vbBinaryCompare) <> 0 Then
                         strtime = InStr(starLoc, strdata, "*", vbBinaryCompare)
-                        ' Split replaces this array, so its length is the received field count.
-                        ' With fewer than 11 fields an index below throws, and the Catch then
-                        ' restarts the port through InitCommand.
-                        Commastr = New String(11) {}
+                        ' Split gives one element a received field. With fewer than 11 fields an
+                        ' index below throws, and the Catch then restarts the port through
+                        ' InitCommand.
                         ' InStr positions are 1-based while Substring is 0-based, so starting at
                         ' starLoc skips the "P" and the slice stops just before the "*". For
                         ' "$PMTKLOG,1,..." starLoc is 2 and the slice begins "MTKLOG,", so field 0
