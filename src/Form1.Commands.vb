@@ -451,9 +451,9 @@ Partial Public Class Form1
     Private Sub HZtimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HZtimer.Tick
 
         Dim StartPST As Integer
-        Dim LenPST As Integer
+        Dim EndPST As Integer
 
-        Dim ChkSum() As String
+        Dim Fields() As String
 
         Try
             If SerialPort1.IsOpen Then
@@ -469,19 +469,19 @@ Partial Public Class Form1
                     ' A reply without a "*" after the name is not yet complete in strdata. Parsing
                     ' is skipped and the query repeats on the next tick.
                     If strdata.IndexOf("*", StartPST) > 0 Then
-                        LenPST = strdata.IndexOf("*", StartPST)
+                        EndPST = strdata.IndexOf("*", StartPST)
                         ' For a reply "$PMTK500,1000,0,0,0,0*..." the text between the start and
                         ' "*" is "MTK500,1000,0,0,0,0". Split gives
-                        ' {"MTK500","1000","0","0","0","0"}, so ChkSum(1) is 1000. A reply with no
+                        ' {"MTK500","1000","0","0","0","0"}, so Fields(1) is 1000. A reply with no
                         ' comma has no element 1 and ends up in the Catch.
-                        ChkSum = Split(strdata.Substring(StartPST, LenPST - StartPST), ",")
+                        Fields = Split(strdata.Substring(StartPST, EndPST - StartPST), ",")
 
                         ' Only 1000 and 100 change the intervals. Any other value leaves Timer1
                         ' and Timer2 as they were, but the query still stops below.
-                        If Val(ChkSum(1)) = 1000 Then ' 1Hz
+                        If Val(Fields(1)) = 1000 Then ' 1Hz
                             Timer1.Interval = 100   '1HZ
                             Timer2.Interval = 1000  '1HZ
-                        ElseIf Val(ChkSum(1)) = 100 Then '10Hz
+                        ElseIf Val(Fields(1)) = 100 Then '10Hz
                             Timer1.Interval = 50   '10HZ
                             Timer2.Interval = 100  '10HZ
                         End If
@@ -503,9 +503,9 @@ Partial Public Class Form1
     Private Sub NMATimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NMATimer.Tick
 
         Dim StartPST As Integer
-        Dim LenPST As Integer
+        Dim EndPST As Integer
 
-        Dim ChkSum() As String
+        Dim Fields() As String
 
         Try
             If SerialPort1.IsOpen Then
@@ -518,12 +518,12 @@ Partial Public Class Form1
                     ' after the name.
                     StartPST = InStr(strdata, "PMTK514")
                     If strdata.IndexOf("*", StartPST) > 0 Then
-                        LenPST = strdata.IndexOf("*", StartPST)
-                        ChkSum = Split(strdata.Substring(StartPST, LenPST - StartPST), ",")
+                        EndPST = strdata.IndexOf("*", StartPST)
+                        Fields = Split(strdata.Substring(StartPST, EndPST - StartPST), ",")
 
                         ' Field 5 after the name drives flagGSA. Any nonzero value, or text Val
                         ' reads as nonzero, sets it true.
-                        If Val(ChkSum(5)) = 0 Then
+                        If Val(Fields(5)) = 0 Then
                             flagGSA = False
                         Else
                             flagGSA = True
@@ -531,7 +531,7 @@ Partial Public Class Form1
 
                         ' Field 4 after the name drives flagGGA, with the same zero or nonzero
                         ' rule.
-                        If Val(ChkSum(4)) = 0 Then
+                        If Val(Fields(4)) = 0 Then
                             flagGGA = False
                         Else
                             flagGGA = True

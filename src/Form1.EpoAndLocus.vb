@@ -357,7 +357,7 @@ Partial Public Class Form1
         parseIn = EPOtemp.Concat(strIn).ToArray()
         EPOtemp = parseIn
         Dim Raw_msg As String = ""
-        Dim tMpStr As String
+        Dim ackHex As String
         Try
             For indx = 0 To UBound(parseIn)
                 Raw_msg = Raw_msg & String.Format("{0:X2}", parseIn(indx))
@@ -366,9 +366,9 @@ Partial Public Class Form1
             If idxheader > 0 AndAlso Len(Raw_msg) - idxheader >= 23 Then
                 EPOtemp = New Byte() {}
                 FailCount = 0
-                tMpStr = Raw_msg.Substring(idxheader - 1, 24)
-                accuCount = Val("&H" & tMpStr.Substring(12, 2)) + (Val("&H" & tMpStr.Substring(14, 2)) * 256)
-                pktPreCnt = Val(tMpStr.Substring(16, 2))
+                ackHex = Raw_msg.Substring(idxheader - 1, 24)
+                accuCount = Val("&H" & ackHex.Substring(12, 2)) + (Val("&H" & ackHex.Substring(14, 2)) * 256)
+                pktPreCnt = Val(ackHex.Substring(16, 2))
                 If accuCount = EPOcnt - 1 Then
                     If (pktPreCnt = 1) Then
                         sendEPO()
