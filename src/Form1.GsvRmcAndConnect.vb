@@ -60,12 +60,11 @@ Partial Public Class Form1
                     Disp_Sat_Num = Disp_Sat_Num + 1
                 Next
             Else
-                Dim k As Single, j As Single
-                j = 1
+                Dim k As Single
                 ' Count in the last sentence. For example, 10 in view and message 3 give 4 - (12 -
                 ' 10) = 2.
                 k = 4 - (4 * Val(strPart(2)) - Val(strPart(3)))
-                For i = j To k
+                For i = 1 To k
                     If Not (Val(strPart(i * 4 + 3)) = 0 And Val(strPart(i * 4 + 3)) = 0) Then
                         If strPart(i * 4) = "193" Then
                             Me.GroupBox2.Controls("lbsn" & Disp_Sat_Num + 1).Text = "93"
